@@ -1,0 +1,621 @@
+Imports System.IO
+
+Namespace BELTARIA
+
+Public Class ParseAPI
+
+    Private sOldAPI As String
+    Private sNewAPI As String
+    Private pFile As String
+    Private pReader As StreamReader
+
+    ''' <summary>
+    ''' A missing file leaves pFile empty, and every Get method then returns without reading
+    ''' anything.
+    ''' </summary>
+    Public Sub New(ByVal sFile As String)
+        If IO.File.Exists(sFile) Then
+            pFile = sFile
+        Else
+            pFile = ""
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Reads every Type ... End Type block and builds a Basic Structure and a C# struct for it,
+    ''' keyed by the type name. Lines outside a block are ignored.
+    ''' </summary>
+    Public Sub GetTypeInfo()
+
+        '/// Declares & Variables
+        Dim sHeader As String = String.Empty
+        Dim sDetail As String = String.Empty
+        Dim sColumn As String = String.Empty
+        Dim sTYPENAME As String = String.Empty
+        Dim bTypeReached As Boolean = False
+        Dim bBypass As Boolean = False
+
+        '/// Make sure we have a file to read
+        If pFile <> "" Then
+
+            '/// Make sure the specified file exists.
+            If Not IO.File.Exists(Me.pFile) Then
+                APIViewer12.BELTARIA.FileHandling.Types = Nothing
+                Exit Sub
+            End If
+
+            '/// Set read the entire file in and process each line seperatly
+            Dim pReader As StreamReader = File.OpenText(pFile)
+            Dim sLine As String = pReader.ReadLine
+
+            '/// read the typedef structures defing the definitions and store info in a Dictionary object.
+            Do While Not sLine Is Nothing
+
+                If bTypeReached = False And InStr(1, sLine, "Type ", vbBinaryCompare) <> 0 Then
+
+                    If Not sLine.StartsWith("'") Then
+
+                        ' Only a bare "Type NAME" line (two space-separated tokens) starts a
+                        ' block; "Public Type X" or a header with a trailing comment is not taken
+                        ' as a start.
+                        If Split(sLine, " ").Length <= 2 Then
+                            sTYPENAME = Split(sLine, " ")(1).ToString
+                            sColumn = sLine
+
+                            ' Basic and C# headers need different attribute syntax; ^^SCOPE^^
+                            ' stays in the stored text as a marker, and nothing in this class
+                            ' replaces it.
+                            sLine = sLine.Replace("Type ", "<StructLayout(LayoutKind.Sequential)> ^^SCOPE^^  Structure ").ToString
+                            sColumn = sColumn.Replace("Type ", "[StructLayout(LayoutKind.Sequential)] " & vbCrLf & "^^SCOPE^^  struct ").ToString & "{" & vbCrLf
+
+                            '/// Set state of parser
+                            bTypeReached = True
+                            ' The header line falls through to the member handling below on this
+                            ' same pass; bBypass makes that pass append the rewritten header
+                            ' instead of treating it as a field.
+                            bBypass = True
+
+                        End If
+                    End If
+                End If
+
+                If (bTypeReached) Then
+                    If InStr(1, sLine, "End Type", vbBinaryCompare) <> 0 Then
+
+                        '/// End of type reached.
+                        sColumn = sLine
+
+                        sLine = sLine.Replace("End Type", "End Structure").ToString
+                        sColumn = sColumn.Replace("End Type", "}" & vbCrLf).ToString
+
+                        sHeader &= sLine & vbCrLf
+                        ' Applied to the whole accumulated block, so every old 32-bit Long becomes
+                        ' the same-sized Basic Integer; the replace works on substrings, not
+                        ' words.
+                        sHeader = sHeader.Replace("Long", "Integer")
+
+                        sDetail &= sColumn & vbCrLf
+                        sDetail = sDetail.Replace("Long", "Integer")
+
+                        ' Long was already turned into Integer above, and ChangeDeclartion maps
+                        ' Integer to "int ".
+                        sDetail = ChangeDeclartion(sDetail)
+
+                        ' Each type is stored twice under the same name: False adds the Basic
+                        ' form, True the C# form.
+                        FileHandling.Types.Add(sTYPENAME, sHeader, False)
+                        FileHandling.Types.Add(sTYPENAME, sDetail, True)
+
+                        ' Reset so the next Type block starts with empty buffers.
+                        sTYPENAME = ""
+                        sHeader = ""
+                        sDetail = ""
+                        bTypeReached = False
+                    Else
+                        Dim bRes As Boolean = False
+                        Dim sReturn As String = ""
+                        Dim strOut As String = ""
+                        ' Example: "szName As String * 32" gives
+                        ' "<MarshalAs(UnmanagedType.ByValTStr,SizeConst:= 32)>^^SCOPE^^ szName As
+                        ' String"; the lines below turn it into the C# attribute, a line break and
+                        ' "^^SCOPE^^ String szName;".
+                        bRes = MarshalStringValue(sLine, sReturn)
+
+                        If bRes Then
+                            strOut = sReturn.Replace("<", "[")
+                            strOut = strOut.Replace(">", "]" & vbCrLf)
+                            ' The +1 starts just after "]", so strSub still begins with the line
+                            ' break; the Trim below removes it along with the spacing.
+                            Dim strSub As String = strOut.Substring(strOut.IndexOf("]" & vbCrLf) + 1)
+                            strSub = strSub.Replace("^^SCOPE^^ ", "").Trim
+                            strSub = ChangeNotation(strSub)
+
+                            ' Keeps the bracketed attribute through its "]" and line break (Len
+                            ' gives 3), then appends the swapped "Type name" member.
+                            sDetail &= strOut.Substring(0, strOut.IndexOf("]" & vbCrLf) + Len("]" & vbCrLf)) & "^^SCOPE^^ " & strSub & ";" & vbCrLf
+                            sHeader &= sReturn & vbCrLf
+
+                        Else
+                            '///
+                            Dim bArr As Boolean = False
+                            Dim sMarshalLine As String = ""
+                            Dim strMarshalOut As String = ""
+                            bArr = MarshalArrayValue(sLine, sMarshalLine)
+
+                            ' The rewritten header line itself contains "(" from its StructLayout
+                            ' attribute, so MarshalArrayValue would match it; bBypass keeps the
+                            ' header's own pass out of this array branch.
+                            If bArr And Not bBypass Then
+                                strMarshalOut = sMarshalLine.Replace("<", "[")
+                                strMarshalOut = strMarshalOut.Replace(">", "]" & vbCrLf)
+                                Dim matchMarshal As String = strMarshalOut.Substring(strMarshalOut.IndexOf("]" & vbCrLf) + 1)
+                                matchMarshal = matchMarshal.Replace("^^SCOPE^^ ", "").Trim
+                                matchMarshal = ChangeNotation(matchMarshal)
+
+                                sDetail &= strMarshalOut.Substring(0, strMarshalOut.IndexOf("]" & vbCrLf) + Len("]" & vbCrLf)) & "^^SCOPE^^ " & matchMarshal & ";" & vbCrLf
+                                sHeader &= sMarshalLine & vbCrLf
+
+                            Else
+
+                                If bBypass Then
+                                    sDetail &= sColumn
+                                    sHeader &= sLine & vbCrLf
+
+                                Else
+
+                                    ' Plain member: "left As Long" becomes "Long left", and later
+                                    ' "int  left" after ChangeDeclartion.
+                                    Dim tmpLine As String = ChangeNotation(sColumn)
+                                    sDetail &= "^^SCOPE^^ " & tmpLine & ";" & vbCrLf
+                                    sHeader &= "^^SCOPE^^ " & sLine & vbCrLf
+                                End If
+                            End If
+                        End If
+                    End If
+                    ' bBypass covers only the header's own pass; every later line in the block is
+                    ' handled as a member.
+                    bBypass = False
+                End If
+                '/// read next line from file
+                sLine = pReader.ReadLine
+                ' sColumn starts each pass as a copy of the raw line; the header and End Type
+                ' branches rewrite sLine and sColumn separately for Basic and C#.
+                sColumn = sLine
+            Loop
+            pReader.Close()
+
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Turns each one-line Const into a Basic line and a C# const keyed by its name: "Const
+    ''' MAX_PATH = 260" gives "^^SCOPE^^ const int MAX_PATH = 260;".
+    ''' </summary>
+    Public Sub GetConstInfo()
+        If pFile <> "" Then
+            '/// Make sure the specified file exists.
+            If Not IO.File.Exists(Me.pFile) Then
+                APIViewer12.BELTARIA.FileHandling.Types = Nothing
+                Exit Sub
+            End If
+
+            Dim pReader As StreamReader = File.OpenText(pFile)
+            Dim sLine As String = pReader.ReadLine
+            Dim sHeader As String = ""
+            Dim sDetail As String = ""
+            Dim sConstName As String = ""
+
+            Do While Not sLine Is Nothing
+
+                If InStr(1, sLine, "Const ", vbBinaryCompare) <> 0 Then
+
+                    If Not sLine.StartsWith("'") Then
+                        '/// Simple property test to see if Length == 1 is == 1 it is a one line declartion not a list.
+                        If Split(sLine, "=").Length <= 2 Then
+                            ' The name is the second space-separated token, so the line must start
+                            ' with "Const".
+                            sConstName = Split(sLine, " ")(1).ToString
+                            sLine = "^^SCOPE^^ " & sLine
+
+                            sHeader = sLine
+                            ' Every C# constant is typed int whatever its value; the value text is
+                            ' copied unchanged.
+                            sHeader = sHeader.Replace("Const", "const int") & ";"
+                            sHeader = sHeader.Replace("'", "//")
+
+                            FileHandling.Constants.Add(sConstName, sLine, False)
+                            FileHandling.Constants.Add(sConstName, sHeader, True)
+                        End If
+                    End If
+                End If
+
+                '/// read next line from file
+                sLine = pReader.ReadLine
+            Loop
+            pReader.Close()
+        End If
+
+    End Sub
+
+    '/// gets declare functions (functions from dll files)
+    Public Sub GetDeclareInfo()
+        If pFile <> "" Then
+            '/// Make sure the specified file exists.
+            If Not IO.File.Exists(Me.pFile) Then
+                APIViewer12.BELTARIA.FileHandling.Types = Nothing
+                Exit Sub
+            End If
+
+            Dim sHeader As String = ""
+            Dim sDetail As String = ""
+            Dim sReturn As String = String.Empty
+            Dim sAlias As String
+            Dim sFuncName As String
+            Dim sLib As String
+            Dim sFuncParams As String
+
+            Dim pReader As StreamReader = File.OpenText(pFile)
+            Dim sLine As String = pReader.ReadLine
+
+            Do While Not sLine Is Nothing
+
+                If InStr(1, sLine, "Declare ", vbBinaryCompare) <> 0 Then
+
+                    If Not sLine.StartsWith("'") Then
+                        ' Needs more than five space-separated tokens; in "Declare Function
+                        ' GetTickCount Lib "kernel32" () As Long" token 2 is the name and token 4
+                        ' the quoted library.
+                        If Split(sLine, " ").Length > 5 Then
+                            ' ** Gets the Declre type: Sub or Function
+                            sFuncName = Split(sLine, " ")(2).ToString
+
+                            sLib = Split(sLine, " ")(4).ToString()
+                            If InStr(sLib, ".") = 0 Then
+                                ' A library named without an extension gets ".dll" inserted before
+                                ' its closing quote: "kernel32" becomes "kernel32.dll". The quote
+                                ' must be the last character.
+                                sLib = sLib.Substring(0, Len(sLib) - 1) & ".dll" & sLib.Substring(Len(sLib) - 1)
+                            End If
+
+                            sFuncParams = ""
+                            Try
+                                ' Parameters are the text between the first "(" and the first ")";
+                                ' if either is missing the Substring throws and the catch leaves
+                                ' the list empty.
+                                sFuncParams = sLine.Substring(sLine.IndexOf("(") + 1, sLine.IndexOf(")") - (sLine.IndexOf("(") + 1))
+                                sFuncName = sFuncName
+
+                                If Split(sLine, " ")(1).Trim.ToString = "Function" Then
+                                    ' The return type is the word after "As " following the first
+                                    ' ")", e.g. "Long" in "() As Long".
+                                    sReturn = Split(sLine.Substring(sLine.IndexOf(")") + 1), "As ")(1).ToString
+
+                                End If
+                            Catch ex As Exception
+                                sFuncParams = ""
+                            End Try
+
+                            ' temp collects the Basic parameters and tmp the C# ones; they start
+                            ' equal and are rewritten separately.
+                            Dim temp As String() = sFuncParams.Split(CChar(","))
+                            Dim tmp As String() = sFuncParams.Split(CChar(","))
+
+                            Dim iMax As Integer = temp.Length
+                            Dim sStructVal As String = String.Empty
+                            If iMax >= 0 Then
+
+                                Dim iStructPad As Integer = 0
+                                For iStructPad = 0 To iMax - 1
+                                    Dim bMarsh As Boolean = False
+
+                                    Dim ss As String() = temp(iStructPad).Trim().Split(CChar(" "))
+
+                                    '/// Invoke proper modifiers for this param
+                                    Dim sTemp As String = tmp(iStructPad)
+                                    sTemp = ChangeNotation(sTemp)
+
+                                    If ss.Length >= 2 Then
+                                        If ss.Length > 3 Then
+                                            ' With four or more tokens, as in "ByVal hWnd As
+                                            ' Long", the type is token 3.
+                                            bMarsh = MarshalStructValue(ss(3).ToString(), sStructVal)
+                                        Else
+                                            bMarsh = MarshalStructValue(ss(1).ToString(), sStructVal)
+                                        End If
+                                    End If
+
+                                    If bMarsh Then
+
+                                        temp(iStructPad) = sStructVal & " " & temp(iStructPad)
+                                        ' The C# side passes the structure by ref with a Struct
+                                        ' marshal attribute, matching the ByRef prefix given to
+                                        ' the Basic side above.
+                                        tmp(iStructPad) = "[MarshalAs(UnmanagedType.Struct)] " & "ref " & " " & sTemp
+
+                                    Else
+                                        tmp(iStructPad) = sTemp
+                                    End If
+                                Next
+
+                                sFuncParams = String.Join(",", temp)
+                                ' With an empty parameter list the text to replace is empty too,
+                                ' and String.Replace rejects an empty old value, so the rewrite is
+                                ' skipped.
+                                If sFuncParams <> "" Then
+                                    sLine = sLine.Replace(sLine.Substring(sLine.IndexOf("(") + 1, sLine.IndexOf(")") - (sLine.IndexOf("(") + 1)), sFuncParams)
+                                End If
+
+                            End If
+
+                            sAlias = "[DllImport(<<DLLIMPORT>>)]"
+                            sAlias = Replace(sAlias, "<<DLLIMPORT>>", sLib, , , vbBinaryCompare) & vbCrLf
+                            ' Example before ChangeDeclartion: "[DllImport("kernel32.dll")]", a
+                            ' line break, then "^^SCOPE^^  static extern Long GetTickCount();". An
+                            ' empty return type is emitted as void.
+                            sAlias += "^^SCOPE^^  static extern" & IIf(sReturn <> "", " " & sReturn, " void ") & " " & sFuncName & "(" & IIf(tmp Is Nothing, " ", Join(tmp, ",")) & ");" & vbCrLf
+
+                            ' sReturn lives outside the loop, so it is cleared here or the next
+                            ' Sub would inherit this return type.
+                            sReturn = ""
+                            sAlias = ChangeDeclartion(sAlias)
+
+                            sLine = "^^SCOPE^^ " & sLine
+                            ' The old Basic Long is 32 bits, the size of the newer Basic Integer.
+                            sLine = sLine.Replace("Long", "Integer")
+
+                            ' Stored twice under the function name: False for the Basic form, True
+                            ' for the C# form.
+                            FileHandling.Declares.Add(sFuncName, sLine, False)
+                            FileHandling.Declares.Add(sFuncName, sAlias, True)
+
+                        End If
+                    End If
+                End If
+
+                '/// read next line from file
+                sLine = pReader.ReadLine
+            Loop
+            pReader.Close()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Same scan and conversion as GetDeclareInfo; only the return-type test and the target store,
+    ''' Torpedoes, differ.
+    ''' </summary>
+    Public Sub GetSubsInfo()
+        If pFile <> "" Then
+            '/// Make sure the specified file exists.
+            If Not IO.File.Exists(Me.pFile) Then
+                APIViewer12.BELTARIA.FileHandling.Types = Nothing
+                Exit Sub
+            End If
+
+            Dim sHeader As String = ""
+            Dim sDetail As String = ""
+            Dim sReturn As String = String.Empty
+            Dim sAlias As String
+            Dim sFuncName As String
+            Dim sLib As String
+            Dim sFuncParams As String
+
+            Dim pReader As StreamReader = File.OpenText(pFile)
+            Dim sLine As String = pReader.ReadLine
+
+            Do While Not sLine Is Nothing
+
+                If InStr(1, sLine, "Declare ", vbBinaryCompare) <> 0 Then
+
+                    If Not sLine.StartsWith("'") Then
+
+                        If Split(sLine, " ").Length > 5 Then
+                            '/// GET THE SUBS
+                            ' ** Gets the Declre type: Sub or Function
+
+                            sFuncName = Split(sLine, " ")(2).ToString
+
+                            sLib = Split(sLine, " ")(4).ToString()
+                            If InStr(sLib, ".") = 0 Then
+                                sLib = sLib.Substring(0, Len(sLib) - 1) & ".dll" & sLib.Substring(Len(sLib) - 1)
+                            End If
+
+                            sFuncParams = ""
+                            Try
+                                sFuncParams = sLine.Substring(sLine.IndexOf("(") + 1, sLine.IndexOf(")") - (sLine.IndexOf("(") + 1))
+                                sFuncName = sFuncName
+
+                                If Split(sLine, " ")(1).Trim.ToString = "Sub" Then
+                                    sReturn = Split(sLine.Substring(sLine.IndexOf(")") + 1), " ")(1).ToString
+
+                                End If
+                            Catch ex As Exception
+                                sFuncParams = ""
+                            End Try
+
+                            Dim temp As String() = sFuncParams.Split(CChar(","))
+                            Dim tmp As String() = sFuncParams.Split(CChar(","))
+
+                            Dim iMax As Integer = temp.Length
+                            Dim sStructVal As String = String.Empty
+
+                            If iMax >= 0 Then
+                                Dim iStructPad As Integer
+                                For iStructPad = 0 To iMax - 1
+
+                                    Dim bMarsh As Boolean = False
+                                    Dim ss As String() = temp(iStructPad).Trim().Split(CChar(" "))
+
+                                    '/// Invoke proper modifiers for this param
+                                    Dim sTemp As String = tmp(iStructPad)
+                                    sTemp = ChangeNotation(sTemp)
+
+                                    If ss.Length >= 2 Then
+                                        If ss.Length > 3 Then
+                                            bMarsh = MarshalStructValue(ss(3).ToString(), sStructVal)
+                                        Else
+                                            bMarsh = MarshalStructValue(ss(1).ToString(), sStructVal)
+                                        End If
+                                    End If
+
+                                    If bMarsh Then
+
+                                        temp(iStructPad) = sStructVal & " " & temp(iStructPad)
+                                        tmp(iStructPad) = "[MarshalAs(UnmanagedType.Struct)] " & "ref " & " " & sTemp
+
+                                    Else
+                                        tmp(iStructPad) = sTemp
+                                    End If
+
+                                Next
+
+                                sFuncParams = String.Join(",", temp)
+                                If sFuncParams <> "" Then
+                                    sLine = sLine.Replace(sLine.Substring(sLine.IndexOf("(") + 1, sLine.IndexOf(")") - (sLine.IndexOf("(") + 1)), sFuncParams)
+                                End If
+
+                            End If
+
+                            sAlias = "[DllImport(<<DLLIMPORT>>)]"
+                            sAlias = Replace(sAlias, "<<DLLIMPORT>>", sLib, , , vbBinaryCompare) & vbCrLf
+                            sAlias += "^^SCOPE^^  static extern" & IIf(sReturn <> "", " " & sReturn, " void ") & " " & sFuncName & "(" & IIf(tmp Is Nothing, " ", Join(tmp, ",")) & ");" & vbCrLf
+
+                            sReturn = ""
+                            sAlias = ChangeDeclartion(sAlias)
+
+                            sLine = "^^SCOPE^^ " & sLine
+                            sLine = sLine.Replace("Long", "Integer")
+
+                            FileHandling.Torpedoes.Add(sFuncName, sLine, False)
+                            FileHandling.Torpedoes.Add(sFuncName, sAlias, True)
+                        End If
+                    End If
+
+                End If
+                '/// read next line from file
+
+                sLine = pReader.ReadLine
+            Loop
+            pReader.Close()
+
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Any type name other than these six, compared case-sensitively, is taken for a user structure
+    ''' and gets the Struct marshal prefix with ByRef.
+    ''' </summary>
+    Private Function MarshalStructValue(ByVal strA As String, ByRef sReturn As String) As Boolean
+        If String.Compare(strA, "Long") = 0 Then
+            Return False
+        ElseIf String.Compare(strA, "Integer") = 0 Then
+            Return False
+        ElseIf String.Compare(strA, "Byte") = 0 Then
+            Return False
+        ElseIf String.Compare(strA, "Any") = 0 Then
+            Return False
+        ElseIf String.Compare(strA, "Boolean") = 0 Then
+            Return False
+        ElseIf String.Compare(strA, "String") = 0 Then
+            Return False
+        Else
+            sReturn = "<MarshalAs(UnmanagedType.Struct)> ByRef "
+            Return True
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Turns a fixed array member into a ByValArray field: "data(16) As Byte" gives
+    ''' "&lt;MarshalAs(UnmanagedType.ByValArray,SizeConst:=16)&gt;^^SCOPE^^ data As Byte". A "(" at
+    ''' position 0 does not count.
+    ''' </summary>
+    Private Function MarshalArrayValue(ByVal strA As String, ByRef sReturn As String) As Boolean
+        If strA.IndexOf("(") > 0 Then
+
+            ' Gets the Param Name not the Values
+            Dim sArrSize As String = strA.Substring(strA.IndexOf("(") + 1, strA.IndexOf(")") - (strA.IndexOf("(") + 1))
+
+            ' Replace it all
+            Dim sMarObj As String = "<MarshalAs(UnmanagedType.ByValArray,SizeConst:=SIZEOFARRAY)>"
+            sMarObj = Replace(sMarObj, "SIZEOFARRAY", sArrSize, , , vbBinaryCompare)
+
+            strA = strA.Replace(sArrSize, "")
+            strA = strA.Replace("(", "")
+            strA = strA.Replace(")", "")
+
+            sReturn = sMarObj & "^^SCOPE^^ " & strA
+
+            Return True
+        Else
+            Return False
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Handles fixed-length strings "name As String * N"; the size is everything after "*", spaces
+    ''' included, and a "*" at position 0 does not count.
+    ''' </summary>
+    Private Function MarshalStringValue(ByVal strA As String, ByRef sReturn As String) As Boolean
+        If strA.IndexOf("*") > 0 Then
+
+            ' Gets the Param Name not the Values
+            Dim sArrSize As String = strA.Substring(strA.IndexOf("*") + 1)
+
+            ' Replace it all
+            Dim sMarObj As String = "<MarshalAs(UnmanagedType.ByValTStr,SizeConst:=SIZEOFARRAY)>"
+            sMarObj = Replace(sMarObj, "SIZEOFARRAY", sArrSize, , , vbBinaryCompare)
+
+            strA = strA.Replace(sArrSize, "")
+            strA = strA.Replace("*", "")
+            strA = strA.Trim
+
+            sReturn = sMarObj & "^^SCOPE^^ " & strA
+
+            Return True
+        Else
+            Return False
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Case-sensitive substring replacement, not by word; each result ends in a space so the type
+    ''' stays apart from the following name. Double maps to float.
+    ''' </summary>
+    Private Function ChangeDeclartion(ByVal strA As String) As String
+        strA = strA.Replace("Integer", "int ")
+        strA = strA.Replace("Long", "int ")
+        strA = strA.Replace("Byte", "byte ")
+        strA = strA.Replace("Double", "float ")
+        strA = strA.Replace("String", "string ")
+        strA = strA.Replace("Any", "int ")
+
+        Return strA
+    End Function
+
+
+    ''' <summary>
+    ''' Drops ByVal/ByRef and any trailing comment, then swaps "name As Type" to "Type name": "ByVal
+    ''' hWnd As Long" gives "Long hWnd". Returns "" when there is no " As ".
+    ''' </summary>
+    Private Function ChangeNotation(ByVal strA As String) As String
+
+        strA = strA.Replace("ByRef", "")
+        strA = strA.Replace("ByVal", "")
+        Dim Buffer As String
+        If InStr(strA, "'") > 0 Then
+            ' InStr is 1-based, so taking InStr - 1 characters keeps only the text before the
+            ' quote.
+            strA = strA.Substring(0, InStr(strA, "'") - 1).Trim
+        End If
+
+        Dim st As String() = Split(strA.Trim.ToString(), " As ")
+        If st.Length > 1 Then
+            Buffer = st(st.Length() - 1) & " " & st(st.Length() - 2)
+            Return (Buffer)
+        Else
+            Return ""
+        End If
+    End Function
+
+End Class
+End Namespace
