@@ -1,0 +1,13 @@
+Public Class frmAbout
+
+    Private Sub frmAbout_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Text = "About " & My.Application.Info.Title
+        lblTitle.Text = My.Application.Info.Title
+        lblVersion.Text = "Version " & My.Application.Info.Version.ToString
+    End Sub
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        Me.Close()
+    End Sub
+
+End Class
