@@ -321,7 +321,7 @@ Public Class ParseAPI
                                             ' Long", the type is token 3.
                                             bMarsh = MarshalStructValue(ss(3).ToString(), sStructVal)
                                         Else
-                                            bMarsh = MarshalStructValue(ss(1).ToString(), sStructVal)
+                                            bMarsh = MarshalStructValue(ss(ss.Length - 1).ToString(), sStructVal)
                                         End If
                                     End If
 
@@ -381,8 +381,8 @@ Public Class ParseAPI
     End Sub
 
     ''' <summary>
-    ''' Same scan and conversion as GetDeclareInfo; only the return-type test and the target store,
-    ''' Torpedoes, differ.
+    ''' Same scan and conversion as GetDeclareInfo; only the target store, Torpedoes, differs. A Sub
+    ''' has no return type and gets void.
     ''' </summary>
     Public Sub GetSubsInfo()
         If pFile <> "" Then
@@ -425,8 +425,8 @@ Public Class ParseAPI
                                 sFuncParams = sLine.Substring(sLine.IndexOf("(") + 1, sLine.IndexOf(")") - (sLine.IndexOf("(") + 1))
                                 sFuncName = sFuncName
 
-                                If Split(sLine, " ")(1).Trim.ToString = "Sub" Then
-                                    sReturn = Split(sLine.Substring(sLine.IndexOf(")") + 1), " ")(1).ToString
+                                If Split(sLine, " ")(1).Trim.ToString = "Function" Then
+                                    sReturn = Split(sLine.Substring(sLine.IndexOf(")") + 1), "As ")(1).ToString
 
                                 End If
                             Catch ex As Exception
@@ -454,7 +454,7 @@ Public Class ParseAPI
                                         If ss.Length > 3 Then
                                             bMarsh = MarshalStructValue(ss(3).ToString(), sStructVal)
                                         Else
-                                            bMarsh = MarshalStructValue(ss(1).ToString(), sStructVal)
+                                            bMarsh = MarshalStructValue(ss(ss.Length - 1).ToString(), sStructVal)
                                         End If
                                     End If
 
