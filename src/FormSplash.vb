@@ -2,7 +2,7 @@ Public NotInheritable Class FormSplash
 
     ''' <summary>
     ''' Shows the loading step on the splash that MyApplication put up; frmViewer_Load holds the UI
-    ''' thread, so the splash is let paint here. With no splash shown it does nothing.
+    ''' thread, so Status lets the splash paint. With no splash shown it does nothing.
     ''' </summary>
     Public Shared Sub Status(ByVal sText As String)
         Dim pSplash As FormSplash = TryCast(My.Application.SplashScreen, FormSplash)
