@@ -336,7 +336,8 @@ Public Class frmViewer
 
     Private Sub btnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopy.Click
         ' Clipboard.SetText throws ArgumentNullException for an empty string, so Copy with nothing
-        ' collected raises it.
+        ' collected does nothing.
+        If txtAddSelected.Text = "" Then Exit Sub
         Clipboard.SetText(txtAddSelected.Text)
     End Sub
 

@@ -9,23 +9,39 @@ Public Class ParseAPITests
     <Fact>
     Public Sub GetConstInfoKeepsOneLineConstantsOnly()
         FileHandling.Constants = New CConst
-        Call New ParseAPI(WriteLines("' Const SKIPPED = 1", "Const MAX_PATH = 260", "Const A = 1, B = 2")).GetConstInfo()
+        Call New ParseAPI(WriteLines("' Const SKIPPED = 1", "Const MAX_PATH = 260", "Const A = 1, B = 2",
+                                     "Const INVALID_HANDLE_VALUE = -1 ' all bits set")).GetConstInfo()
 
-        Assert.Equal(1, FileHandling.Constants.Count)
+        Assert.Equal(2, FileHandling.Constants.Count)
         Assert.Equal("^^SCOPE^^ Const MAX_PATH = 260", FileHandling.Constants.GetData("MAX_PATH"))
         Assert.Equal("^^SCOPE^^ const int MAX_PATH = 260;", FileHandling.Constants.GetDataCSharp("MAX_PATH"))
+        ' A trailing comment follows the semicolon.
+        Assert.Equal("^^SCOPE^^ const int INVALID_HANDLE_VALUE = -1; // all bits set", FileHandling.Constants.GetDataCSharp("INVALID_HANDLE_VALUE"))
     End Sub
 
     <Fact>
     Public Sub GetDeclareInfoMarshalsStructureParametersOnly()
         FileHandling.Declares = New CDeclare
         Call New ParseAPI(WriteLines("Declare Function GetWindowRect Lib ""user32"" (ByVal hwnd As Long, lpRect As RECT) As Long",
-                                     "Declare Function GetExitCodeProcess Lib ""kernel32.dll"" (ByVal hProcess As Long, lpExitCode As Long) As Long")).GetDeclareInfo()
+                                     "Declare Function GetExitCodeProcess Lib ""kernel32.dll"" (ByVal hProcess As Long, lpExitCode As Long) As Long",
+                                     "Declare Function VariantTimeToSystemTime Lib ""oleaut32"" (ByVal vtime As Double, lpSystemTime As SYSTEMTIME) As Long")).GetDeclareInfo()
 
         Assert.Equal("^^SCOPE^^ Declare Function GetWindowRect Lib ""user32"" (ByVal hwnd As Integer,<MarshalAs(UnmanagedType.Struct)> ByRef   lpRect As RECT) As Integer", FileHandling.Declares.GetData(0))
         Assert.Equal("[DllImport(""user32.dll"")]" & vbCrLf & "^^SCOPE^^  static extern int  GetWindowRect(int  hwnd,[MarshalAs(UnmanagedType.Struct)] ref  RECT lpRect);" & vbCrLf, FileHandling.Declares.GetDataCSharp(0))
         ' A plain type written without ByVal is no structure.
         Assert.Equal("[DllImport(""kernel32.dll"")]" & vbCrLf & "^^SCOPE^^  static extern int  GetExitCodeProcess(int  hProcess,int  lpExitCode);" & vbCrLf, FileHandling.Declares.GetDataCSharp("GetExitCodeProcess"))
+        ' Nor is a Double, which stays 64 bits in C#.
+        Assert.Equal("^^SCOPE^^ Declare Function VariantTimeToSystemTime Lib ""oleaut32"" (ByVal vtime As Double,<MarshalAs(UnmanagedType.Struct)> ByRef   lpSystemTime As SYSTEMTIME) As Integer", FileHandling.Declares.GetData("VariantTimeToSystemTime"))
+        Assert.Contains("static extern int  VariantTimeToSystemTime(double  vtime,[MarshalAs(UnmanagedType.Struct)] ref  SYSTEMTIME lpSystemTime);", FileHandling.Declares.GetDataCSharp("VariantTimeToSystemTime"))
+    End Sub
+
+    <Fact>
+    Public Sub GetDeclareInfoRewritesTypesButNotNames()
+        FileHandling.Declares = New CDeclare
+        Call New ParseAPI(WriteLines("Declare Function GetWindowLong Lib ""user32"" Alias ""GetWindowLongA"" (ByVal hwnd As Long, ByVal nIndex As Long) As Long")).GetDeclareInfo()
+
+        Assert.Equal("^^SCOPE^^ Declare Function GetWindowLong Lib ""user32"" Alias ""GetWindowLongA"" (ByVal hwnd As Integer, ByVal nIndex As Integer) As Integer", FileHandling.Declares.GetData(0))
+        Assert.Contains("static extern int  GetWindowLong(int  hwnd,int  nIndex);", FileHandling.Declares.GetDataCSharp(0))
     End Sub
 
     <Fact>
@@ -47,12 +63,12 @@ Public Class ParseAPITests
         Assert.Equal("<StructLayout(LayoutKind.Sequential)> ^^SCOPE^^  Structure VERSIONDATA" & vbCrLf &
                      "^^SCOPE^^     dwSize As Integer" & vbCrLf &
                      "<MarshalAs(UnmanagedType.ByValTStr,SizeConst:= 32)>^^SCOPE^^ szName As String" & vbCrLf &
-                     "<MarshalAs(UnmanagedType.ByValArray,SizeConst:=16)>^^SCOPE^^     bData As Byte" & vbCrLf &
+                     "<MarshalAs(UnmanagedType.ByValArray,SizeConst:=17)>^^SCOPE^^     bData As Byte" & vbCrLf &
                      "End Structure" & vbCrLf, FileHandling.Types.GetData("VERSIONDATA"))
         Assert.Equal("[StructLayout(LayoutKind.Sequential)] " & vbCrLf & "^^SCOPE^^  struct VERSIONDATA{" & vbCrLf &
                      "^^SCOPE^^ int  dwSize;" & vbCrLf &
                      "[MarshalAs(UnmanagedType.ByValTStr,SizeConst:= 32)]" & vbCrLf & "^^SCOPE^^ string  szName;" & vbCrLf &
-                     "[MarshalAs(UnmanagedType.ByValArray,SizeConst:=16)]" & vbCrLf & "^^SCOPE^^ byte  bData;" & vbCrLf &
+                     "[MarshalAs(UnmanagedType.ByValArray,SizeConst:=17)]" & vbCrLf & "^^SCOPE^^ byte  bData;" & vbCrLf &
                      "}" & vbCrLf & vbCrLf, FileHandling.Types.GetDataCSharp("VERSIONDATA"))
     End Sub
 

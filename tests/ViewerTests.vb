@@ -136,6 +136,9 @@ Public Class ViewerTests
 
     <Fact>
     Public Sub CopyPutsTheCollectedTextOnTheClipboard()
+        ' With nothing collected Copy does nothing.
+        pForm.btnCopy.PerformClick()
+
         ShowItem("Constants", "WM_CLOSE")
         pForm.btnAdd.PerformClick()
         pForm.btnCopy.PerformClick()

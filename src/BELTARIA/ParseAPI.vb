@@ -221,8 +221,11 @@ Public Class ParseAPI
                             sHeader = sLine
                             ' Every C# constant is typed int whatever its value; the value text is
                             ' copied unchanged.
-                            sHeader = sHeader.Replace("Const", "const int") & ";"
-                            sHeader = sHeader.Replace("'", "//")
+                            sHeader = sHeader.Replace("Const", "const int")
+                            ' The semicolon goes before a trailing comment, which becomes "//".
+                            Dim sComment As String() = Split(sHeader, "'", 2)
+                            sComment(0) = RTrim(sComment(0)) & ";"
+                            sHeader = Join(sComment, " //")
 
                             FileHandling.Constants.Add(sConstName, sLine, False)
                             FileHandling.Constants.Add(sConstName, sHeader, True)
@@ -361,8 +364,9 @@ Public Class ParseAPI
                             sAlias = ChangeDeclartion(sAlias)
 
                             sLine = "^^SCOPE^^ " & sLine
-                            ' The old Basic Long is 32 bits, the size of the newer Basic Integer.
-                            sLine = sLine.Replace("Long", "Integer")
+                            ' The old Basic Long is 32 bits, the size of the newer Basic Integer;
+                            ' only the type after "As" changes, not a name or alias holding Long.
+                            sLine = sLine.Replace(" As Long", " As Integer")
 
                             ' Stored twice under the function name: False for the Basic form, True
                             ' for the C# form.
@@ -484,7 +488,7 @@ Public Class ParseAPI
                             sAlias = ChangeDeclartion(sAlias)
 
                             sLine = "^^SCOPE^^ " & sLine
-                            sLine = sLine.Replace("Long", "Integer")
+                            sLine = sLine.Replace(" As Long", " As Integer")
 
                             FileHandling.Torpedoes.Add(sFuncName, sLine, False)
                             FileHandling.Torpedoes.Add(sFuncName, sAlias, True)
@@ -502,7 +506,7 @@ Public Class ParseAPI
     End Sub
 
     ''' <summary>
-    ''' Any type name other than these six, compared case-sensitively, is taken for a user structure
+    ''' Any type name other than these nine, compared case-sensitively, is taken for a user structure
     ''' and gets the Struct marshal prefix with ByRef.
     ''' </summary>
     Private Function MarshalStructValue(ByVal strA As String, ByRef sReturn As String) As Boolean
@@ -518,6 +522,12 @@ Public Class ParseAPI
             Return False
         ElseIf String.Compare(strA, "String") = 0 Then
             Return False
+        ElseIf String.Compare(strA, "Double") = 0 Then
+            Return False
+        ElseIf String.Compare(strA, "Single") = 0 Then
+            Return False
+        ElseIf String.Compare(strA, "Currency") = 0 Then
+            Return False
         Else
             sReturn = "<MarshalAs(UnmanagedType.Struct)> ByRef "
             Return True
@@ -526,7 +536,7 @@ Public Class ParseAPI
 
     ''' <summary>
     ''' Turns a fixed array member into a ByValArray field: "data(16) As Byte" gives
-    ''' "&lt;MarshalAs(UnmanagedType.ByValArray,SizeConst:=16)&gt;^^SCOPE^^ data As Byte". A "(" at
+    ''' "&lt;MarshalAs(UnmanagedType.ByValArray,SizeConst:=17)&gt;^^SCOPE^^ data As Byte". A "(" at
     ''' position 0 does not count.
     ''' </summary>
     Private Function MarshalArrayValue(ByVal strA As String, ByRef sReturn As String) As Boolean
@@ -537,7 +547,8 @@ Public Class ParseAPI
 
             ' Replace it all
             Dim sMarObj As String = "<MarshalAs(UnmanagedType.ByValArray,SizeConst:=SIZEOFARRAY)>"
-            sMarObj = Replace(sMarObj, "SIZEOFARRAY", sArrSize, , , vbBinaryCompare)
+            ' A Basic array (N) holds N + 1 elements, 0 to N; a named bound keeps its name.
+            sMarObj = Replace(sMarObj, "SIZEOFARRAY", IIf(IsNumeric(sArrSize), Val(sArrSize) + 1, sArrSize & " + 1"), , , vbBinaryCompare)
 
             strA = strA.Replace(sArrSize, "")
             strA = strA.Replace("(", "")
@@ -578,16 +589,16 @@ Public Class ParseAPI
     End Function
 
     ''' <summary>
-    ''' Case-sensitive substring replacement, not by word; each result ends in a space so the type
-    ''' stays apart from the following name. Double maps to float.
+    ''' Case-sensitive replacement of whole words, so a name holding a type word stays whole; each
+    ''' result ends in a space so the type stays apart from the following name.
     ''' </summary>
     Private Function ChangeDeclartion(ByVal strA As String) As String
-        strA = strA.Replace("Integer", "int ")
-        strA = strA.Replace("Long", "int ")
-        strA = strA.Replace("Byte", "byte ")
-        strA = strA.Replace("Double", "float ")
-        strA = strA.Replace("String", "string ")
-        strA = strA.Replace("Any", "int ")
+        strA = Text.RegularExpressions.Regex.Replace(strA, "\bInteger\b", "int ")
+        strA = Text.RegularExpressions.Regex.Replace(strA, "\bLong\b", "int ")
+        strA = Text.RegularExpressions.Regex.Replace(strA, "\bByte\b", "byte ")
+        strA = Text.RegularExpressions.Regex.Replace(strA, "\bDouble\b", "double ")
+        strA = Text.RegularExpressions.Regex.Replace(strA, "\bString\b", "string ")
+        strA = Text.RegularExpressions.Regex.Replace(strA, "\bAny\b", "int ")
 
         Return strA
     End Function
