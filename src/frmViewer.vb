@@ -68,7 +68,7 @@ Public Class frmViewer
     Sub LoadSubs()
 
         Dim par As New ParseAPI(strFile3)
-        FileHandling.Torpedoes = New CSubs
+        FileHandling.Subs = New CSubs
         Dim PA As New Threading.Thread(AddressOf par.GetSubsInfo)
 
         'Start the thrread grabbing the file.
@@ -131,7 +131,7 @@ Public Class frmViewer
                 End If
             Case "Subs"
                 If lstItems.SelectedItem Is Nothing = False Then
-                    txtSelectedItems.Text = Replace(FileHandling.Torpedoes.GetData(lstItems.SelectedItem), "^^SCOPE^^ ", IIf(rbPublic.Checked = True, "Public ", "Private "), 1, -1)
+                    txtSelectedItems.Text = Replace(FileHandling.Subs.GetData(lstItems.SelectedItem), "^^SCOPE^^ ", IIf(rbPublic.Checked = True, "Public ", "Private "), 1, -1)
                 End If
             Case Else
 
@@ -158,7 +158,7 @@ Public Class frmViewer
                 End If
             Case "Subs"
                 If lstItems.SelectedItem Is Nothing = False Then
-                    txtSelectedItems.Text = Replace(FileHandling.Torpedoes.GetDataCSharp(lstItems.SelectedItem), "^^SCOPE^^ ", IIf(rbPublic.Checked = True, "public ", "private "), 1, -1)
+                    txtSelectedItems.Text = Replace(FileHandling.Subs.GetDataCSharp(lstItems.SelectedItem), "^^SCOPE^^ ", IIf(rbPublic.Checked = True, "public ", "private "), 1, -1)
                 End If
             Case Else
 
@@ -233,8 +233,8 @@ Public Class frmViewer
                 Next
             Case "Subs"
                 lstItems.Items.Clear()
-                For i As Integer = 0 To FileHandling.Torpedoes.Count - 1
-                    If FileHandling.Torpedoes.GetKey(i) <> "" Then lstItems.Items.Add(FileHandling.Torpedoes.GetKey(i).ToString)
+                For i As Integer = 0 To FileHandling.Subs.Count - 1
+                    If FileHandling.Subs.GetKey(i) <> "" Then lstItems.Items.Add(FileHandling.Subs.GetKey(i).ToString)
                 Next
             Case Else
 
@@ -277,9 +277,9 @@ Public Class frmViewer
             Case "Subs"
                 If lstItems.SelectedItem Is Nothing = False Then
                     If rbCS.Checked = True Then
-                        txtSelectedItems.Text = Replace(FileHandling.Torpedoes.GetDataCSharp(lstItems.SelectedItem), "^^SCOPE^^ ", IIf(rbPublic.Checked = True, "public ", "private "), 1, -1)
+                        txtSelectedItems.Text = Replace(FileHandling.Subs.GetDataCSharp(lstItems.SelectedItem), "^^SCOPE^^ ", IIf(rbPublic.Checked = True, "public ", "private "), 1, -1)
                     Else
-                        txtSelectedItems.Text = Replace(FileHandling.Torpedoes.GetData(lstItems.SelectedItem), "^^SCOPE^^ ", IIf(rbPublic.Checked = True, "Public ", "Private "), 1, -1)
+                        txtSelectedItems.Text = Replace(FileHandling.Subs.GetData(lstItems.SelectedItem), "^^SCOPE^^ ", IIf(rbPublic.Checked = True, "Public ", "Private "), 1, -1)
                     End If
                 End If
             Case Else

@@ -46,13 +46,13 @@ Public Class ParseAPITests
 
     <Fact>
     Public Sub GetSubsInfoKeepsParametersAndGivesVoid()
-        FileHandling.Torpedoes = New CSubs
+        FileHandling.Subs = New CSubs
         Call New ParseAPI(WriteLines("Declare Sub Sleep Lib ""kernel32"" (ByVal dwMilliseconds As Long)",
                                      "Declare Sub GetSystemTime Lib ""kernel32"" (lpSystemTime As SYSTEMTIME)")).GetSubsInfo()
 
-        Assert.Equal("[DllImport(""kernel32.dll"")]" & vbCrLf & "^^SCOPE^^  static extern void  Sleep(int  dwMilliseconds);" & vbCrLf, FileHandling.Torpedoes.GetDataCSharp("Sleep"))
-        Assert.Equal("^^SCOPE^^ Declare Sub GetSystemTime Lib ""kernel32"" (<MarshalAs(UnmanagedType.Struct)> ByRef  lpSystemTime As SYSTEMTIME)", FileHandling.Torpedoes.GetData("GetSystemTime"))
-        Assert.Contains("static extern void  GetSystemTime([MarshalAs(UnmanagedType.Struct)] ref  SYSTEMTIME lpSystemTime);", FileHandling.Torpedoes.GetDataCSharp("GetSystemTime"))
+        Assert.Equal("[DllImport(""kernel32.dll"")]" & vbCrLf & "^^SCOPE^^  static extern void  Sleep(int  dwMilliseconds);" & vbCrLf, FileHandling.Subs.GetDataCSharp("Sleep"))
+        Assert.Equal("^^SCOPE^^ Declare Sub GetSystemTime Lib ""kernel32"" (<MarshalAs(UnmanagedType.Struct)> ByRef  lpSystemTime As SYSTEMTIME)", FileHandling.Subs.GetData("GetSystemTime"))
+        Assert.Contains("static extern void  GetSystemTime([MarshalAs(UnmanagedType.Struct)] ref  SYSTEMTIME lpSystemTime);", FileHandling.Subs.GetDataCSharp("GetSystemTime"))
     End Sub
 
     <Fact>

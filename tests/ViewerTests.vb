@@ -58,7 +58,7 @@ Public Class ViewerTests
     Public Sub StartLoadsAllFourFilesAndListsConstants()
         Assert.Equal(2, FileHandling.Constants.Count)
         Assert.Equal(2, FileHandling.Declares.Count)
-        Assert.Equal(1, FileHandling.Torpedoes.Count)
+        Assert.Equal(1, FileHandling.Subs.Count)
         Assert.Equal(1, FileHandling.Types.Count)
 
         pForm.cmbAPI.SelectedItem = "Constants"

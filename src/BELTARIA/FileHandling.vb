@@ -7,7 +7,7 @@ Namespace BELTARIA
 Public Class FileHandling
     Public Shared Constants As CConst
     Public Shared Declares As CDeclare
-    Public Shared Torpedoes As CSubs
+    Public Shared Subs As CSubs
     Public Shared Types As CTypes
 End Class
 

@@ -385,7 +385,7 @@ Public Class ParseAPI
     End Sub
 
     ''' <summary>
-    ''' Same scan and conversion as GetDeclareInfo; only the target store, Torpedoes, differs. A Sub
+    ''' Same scan and conversion as GetDeclareInfo; only the target store, Subs, differs. A Sub
     ''' has no return type and gets void.
     ''' </summary>
     Public Sub GetSubsInfo()
@@ -490,8 +490,8 @@ Public Class ParseAPI
                             sLine = "^^SCOPE^^ " & sLine
                             sLine = sLine.Replace(" As Long", " As Integer")
 
-                            FileHandling.Torpedoes.Add(sFuncName, sLine, False)
-                            FileHandling.Torpedoes.Add(sFuncName, sAlias, True)
+                            FileHandling.Subs.Add(sFuncName, sLine, False)
+                            FileHandling.Subs.Add(sFuncName, sAlias, True)
                         End If
                     End If
 
