@@ -253,7 +253,7 @@ Public Class ParseAPI
             Dim sHeader As String = ""
             Dim sDetail As String = ""
             Dim sReturn As String = String.Empty
-            Dim sAlias As String
+            Dim sCSharp As String
             Dim sFuncName As String
             Dim sLib As String
             Dim sFuncParams As String
@@ -299,49 +299,49 @@ Public Class ParseAPI
                                 sFuncParams = ""
                             End Try
 
-                            ' temp collects the Basic parameters and tmp the C# ones; they start
-                            ' equal and are rewritten separately.
-                            Dim temp As String() = sFuncParams.Split(CChar(","))
-                            Dim tmp As String() = sFuncParams.Split(CChar(","))
+                            ' sBasicParams collects the Basic parameters and sCSharpParams the C#
+                            ' ones; they start equal and are rewritten separately.
+                            Dim sBasicParams As String() = sFuncParams.Split(CChar(","))
+                            Dim sCSharpParams As String() = sFuncParams.Split(CChar(","))
 
-                            Dim iMax As Integer = temp.Length
+                            Dim iMax As Integer = sBasicParams.Length
                             Dim sStructVal As String = String.Empty
                             If iMax >= 0 Then
 
-                                Dim iStructPad As Integer = 0
-                                For iStructPad = 0 To iMax - 1
+                                Dim iParam As Integer = 0
+                                For iParam = 0 To iMax - 1
                                     Dim bMarsh As Boolean = False
 
-                                    Dim ss As String() = temp(iStructPad).Trim().Split(CChar(" "))
+                                    Dim sWords As String() = sBasicParams(iParam).Trim().Split(CChar(" "))
 
                                     '/// Invoke proper modifiers for this param
-                                    Dim sTemp As String = tmp(iStructPad)
-                                    sTemp = ChangeNotation(sTemp)
+                                    Dim sCSharpParam As String = sCSharpParams(iParam)
+                                    sCSharpParam = ChangeNotation(sCSharpParam)
 
-                                    If ss.Length >= 2 Then
-                                        If ss.Length > 3 Then
+                                    If sWords.Length >= 2 Then
+                                        If sWords.Length > 3 Then
                                             ' With four or more tokens, as in "ByVal hWnd As
                                             ' Long", the type is token 3.
-                                            bMarsh = MarshalStructValue(ss(3).ToString(), sStructVal)
+                                            bMarsh = MarshalStructValue(sWords(3).ToString(), sStructVal)
                                         Else
-                                            bMarsh = MarshalStructValue(ss(ss.Length - 1).ToString(), sStructVal)
+                                            bMarsh = MarshalStructValue(sWords(sWords.Length - 1).ToString(), sStructVal)
                                         End If
                                     End If
 
                                     If bMarsh Then
 
-                                        temp(iStructPad) = sStructVal & " " & temp(iStructPad)
+                                        sBasicParams(iParam) = sStructVal & " " & sBasicParams(iParam)
                                         ' The C# side passes the structure by ref with a Struct
                                         ' marshal attribute, matching the ByRef prefix given to
                                         ' the Basic side above.
-                                        tmp(iStructPad) = "[MarshalAs(UnmanagedType.Struct)] " & "ref " & " " & sTemp
+                                        sCSharpParams(iParam) = "[MarshalAs(UnmanagedType.Struct)] " & "ref " & " " & sCSharpParam
 
                                     Else
-                                        tmp(iStructPad) = sTemp
+                                        sCSharpParams(iParam) = sCSharpParam
                                     End If
                                 Next
 
-                                sFuncParams = String.Join(",", temp)
+                                sFuncParams = String.Join(",", sBasicParams)
                                 ' With an empty parameter list the text to replace is empty too,
                                 ' and String.Replace rejects an empty old value, so the rewrite is
                                 ' skipped.
@@ -351,17 +351,17 @@ Public Class ParseAPI
 
                             End If
 
-                            sAlias = "[DllImport(<<DLLIMPORT>>)]"
-                            sAlias = Replace(sAlias, "<<DLLIMPORT>>", sLib, , , vbBinaryCompare) & vbCrLf
+                            sCSharp = "[DllImport(<<DLLIMPORT>>)]"
+                            sCSharp = Replace(sCSharp, "<<DLLIMPORT>>", sLib, , , vbBinaryCompare) & vbCrLf
                             ' Example before ChangeDeclartion: "[DllImport("kernel32.dll")]", a
                             ' line break, then "^^SCOPE^^  static extern Long GetTickCount();". An
                             ' empty return type is emitted as void.
-                            sAlias += "^^SCOPE^^  static extern" & IIf(sReturn <> "", " " & sReturn, " void ") & " " & sFuncName & "(" & IIf(tmp Is Nothing, " ", Join(tmp, ",")) & ");" & vbCrLf
+                            sCSharp += "^^SCOPE^^  static extern" & IIf(sReturn <> "", " " & sReturn, " void ") & " " & sFuncName & "(" & IIf(sCSharpParams Is Nothing, " ", Join(sCSharpParams, ",")) & ");" & vbCrLf
 
                             ' sReturn lives outside the loop, so it is cleared here or the next
                             ' Sub would inherit this return type.
                             sReturn = ""
-                            sAlias = ChangeDeclartion(sAlias)
+                            sCSharp = ChangeDeclartion(sCSharp)
 
                             sLine = "^^SCOPE^^ " & sLine
                             ' The old Basic Long is 32 bits, the size of the newer Basic Integer;
@@ -371,7 +371,7 @@ Public Class ParseAPI
                             ' Stored twice under the function name: False for the Basic form, True
                             ' for the C# form.
                             FileHandling.Declares.Add(sFuncName, sLine, False)
-                            FileHandling.Declares.Add(sFuncName, sAlias, True)
+                            FileHandling.Declares.Add(sFuncName, sCSharp, True)
 
                         End If
                     End If
@@ -399,7 +399,7 @@ Public Class ParseAPI
             Dim sHeader As String = ""
             Dim sDetail As String = ""
             Dim sReturn As String = String.Empty
-            Dim sAlias As String
+            Dim sCSharp As String
             Dim sFuncName As String
             Dim sLib As String
             Dim sFuncParams As String
@@ -437,61 +437,61 @@ Public Class ParseAPI
                                 sFuncParams = ""
                             End Try
 
-                            Dim temp As String() = sFuncParams.Split(CChar(","))
-                            Dim tmp As String() = sFuncParams.Split(CChar(","))
+                            Dim sBasicParams As String() = sFuncParams.Split(CChar(","))
+                            Dim sCSharpParams As String() = sFuncParams.Split(CChar(","))
 
-                            Dim iMax As Integer = temp.Length
+                            Dim iMax As Integer = sBasicParams.Length
                             Dim sStructVal As String = String.Empty
 
                             If iMax >= 0 Then
-                                Dim iStructPad As Integer
-                                For iStructPad = 0 To iMax - 1
+                                Dim iParam As Integer
+                                For iParam = 0 To iMax - 1
 
                                     Dim bMarsh As Boolean = False
-                                    Dim ss As String() = temp(iStructPad).Trim().Split(CChar(" "))
+                                    Dim sWords As String() = sBasicParams(iParam).Trim().Split(CChar(" "))
 
                                     '/// Invoke proper modifiers for this param
-                                    Dim sTemp As String = tmp(iStructPad)
-                                    sTemp = ChangeNotation(sTemp)
+                                    Dim sCSharpParam As String = sCSharpParams(iParam)
+                                    sCSharpParam = ChangeNotation(sCSharpParam)
 
-                                    If ss.Length >= 2 Then
-                                        If ss.Length > 3 Then
-                                            bMarsh = MarshalStructValue(ss(3).ToString(), sStructVal)
+                                    If sWords.Length >= 2 Then
+                                        If sWords.Length > 3 Then
+                                            bMarsh = MarshalStructValue(sWords(3).ToString(), sStructVal)
                                         Else
-                                            bMarsh = MarshalStructValue(ss(ss.Length - 1).ToString(), sStructVal)
+                                            bMarsh = MarshalStructValue(sWords(sWords.Length - 1).ToString(), sStructVal)
                                         End If
                                     End If
 
                                     If bMarsh Then
 
-                                        temp(iStructPad) = sStructVal & " " & temp(iStructPad)
-                                        tmp(iStructPad) = "[MarshalAs(UnmanagedType.Struct)] " & "ref " & " " & sTemp
+                                        sBasicParams(iParam) = sStructVal & " " & sBasicParams(iParam)
+                                        sCSharpParams(iParam) = "[MarshalAs(UnmanagedType.Struct)] " & "ref " & " " & sCSharpParam
 
                                     Else
-                                        tmp(iStructPad) = sTemp
+                                        sCSharpParams(iParam) = sCSharpParam
                                     End If
 
                                 Next
 
-                                sFuncParams = String.Join(",", temp)
+                                sFuncParams = String.Join(",", sBasicParams)
                                 If sFuncParams <> "" Then
                                     sLine = sLine.Replace(sLine.Substring(sLine.IndexOf("(") + 1, sLine.IndexOf(")") - (sLine.IndexOf("(") + 1)), sFuncParams)
                                 End If
 
                             End If
 
-                            sAlias = "[DllImport(<<DLLIMPORT>>)]"
-                            sAlias = Replace(sAlias, "<<DLLIMPORT>>", sLib, , , vbBinaryCompare) & vbCrLf
-                            sAlias += "^^SCOPE^^  static extern" & IIf(sReturn <> "", " " & sReturn, " void ") & " " & sFuncName & "(" & IIf(tmp Is Nothing, " ", Join(tmp, ",")) & ");" & vbCrLf
+                            sCSharp = "[DllImport(<<DLLIMPORT>>)]"
+                            sCSharp = Replace(sCSharp, "<<DLLIMPORT>>", sLib, , , vbBinaryCompare) & vbCrLf
+                            sCSharp += "^^SCOPE^^  static extern" & IIf(sReturn <> "", " " & sReturn, " void ") & " " & sFuncName & "(" & IIf(sCSharpParams Is Nothing, " ", Join(sCSharpParams, ",")) & ");" & vbCrLf
 
                             sReturn = ""
-                            sAlias = ChangeDeclartion(sAlias)
+                            sCSharp = ChangeDeclartion(sCSharp)
 
                             sLine = "^^SCOPE^^ " & sLine
                             sLine = sLine.Replace(" As Long", " As Integer")
 
                             FileHandling.Subs.Add(sFuncName, sLine, False)
-                            FileHandling.Subs.Add(sFuncName, sAlias, True)
+                            FileHandling.Subs.Add(sFuncName, sCSharp, True)
                         End If
                     End If
 
