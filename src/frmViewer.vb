@@ -169,8 +169,8 @@ Public Class frmViewer
         If txtSelectedItems.Text = "" Then Exit Sub
 
         'Force to lower then replace with uppers, then upper tho lower
-        txtSelectedItems.Text = txtSelectedItems.Text.ToString.Replace(IIf(rbCS.Checked = True, "private ", "Private "), IIf(rbCS.Checked = True, "public ", "Public "))
-        txtSelectedItems.Text = txtSelectedItems.Text.ToString.Replace(IIf(rbCS.Checked = True, "Private ", "private "), IIf(rbCS.Checked = True, "public ", "Public "))
+        txtSelectedItems.Text = txtSelectedItems.Text.Replace(IIf(rbCS.Checked = True, "private ", "Private "), IIf(rbCS.Checked = True, "public ", "Public "))
+        txtSelectedItems.Text = txtSelectedItems.Text.Replace(IIf(rbCS.Checked = True, "Private ", "private "), IIf(rbCS.Checked = True, "public ", "Public "))
     End Sub
 
     Private Sub rbPrivate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbPrivate.CheckedChanged
@@ -178,8 +178,8 @@ Public Class frmViewer
 
         ' Mirror of the public handler: both casings of "public " end up in the casing of the
         ' current language.
-        txtSelectedItems.Text = txtSelectedItems.Text.ToString.Replace(IIf(rbCS.Checked = True, "public ", "Public "), IIf(rbCS.Checked = True, "private ", "Private "))
-        txtSelectedItems.Text = txtSelectedItems.Text.ToString.Replace(IIf(rbCS.Checked = True, "Public ", "public "), IIf(rbCS.Checked = True, "private ", "Private "))
+        txtSelectedItems.Text = txtSelectedItems.Text.Replace(IIf(rbCS.Checked = True, "public ", "Public "), IIf(rbCS.Checked = True, "private ", "Private "))
+        txtSelectedItems.Text = txtSelectedItems.Text.Replace(IIf(rbCS.Checked = True, "Public ", "public "), IIf(rbCS.Checked = True, "private ", "Private "))
     End Sub
 
     Private Sub frmViewer_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -219,22 +219,22 @@ Public Class frmViewer
                 For i As Integer = 0 To FileHandling.Constants.Count - 1
                     ' Empty keys are skipped, so list positions may differ from collection
                     ' indexes; lookups go by key text through GetData, never by index.
-                    If FileHandling.Constants.GetKey(i) <> "" Then lstItems.Items.Add(FileHandling.Constants.GetKey(i).ToString)
+                    If FileHandling.Constants.GetKey(i) <> "" Then lstItems.Items.Add(FileHandling.Constants.GetKey(i))
                 Next
             Case "Declares"
                 lstItems.Items.Clear()
                 For i As Integer = 0 To FileHandling.Declares.Count - 1
-                    If FileHandling.Declares.GetKey(i) <> "" Then lstItems.Items.Add(FileHandling.Declares.GetKey(i).ToString)
+                    If FileHandling.Declares.GetKey(i) <> "" Then lstItems.Items.Add(FileHandling.Declares.GetKey(i))
                 Next
             Case "Types"
                 lstItems.Items.Clear()
                 For i As Integer = 0 To FileHandling.Types.Count - 1
-                    If FileHandling.Types.GetKey(i) <> "" Then lstItems.Items.Add(FileHandling.Types.GetKey(i).ToString)
+                    If FileHandling.Types.GetKey(i) <> "" Then lstItems.Items.Add(FileHandling.Types.GetKey(i))
                 Next
             Case "Subs"
                 lstItems.Items.Clear()
                 For i As Integer = 0 To FileHandling.Subs.Count - 1
-                    If FileHandling.Subs.GetKey(i) <> "" Then lstItems.Items.Add(FileHandling.Subs.GetKey(i).ToString)
+                    If FileHandling.Subs.GetKey(i) <> "" Then lstItems.Items.Add(FileHandling.Subs.GetKey(i))
                 Next
             Case Else
 
@@ -374,6 +374,6 @@ Public Class frmViewer
     End Sub
 
     Private Sub wb1_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles wb1.DocumentCompleted
-        lblHost.Text = wb1.Url.Host.ToString
+        lblHost.Text = wb1.Url.Host
     End Sub
 End Class

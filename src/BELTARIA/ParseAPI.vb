@@ -59,14 +59,14 @@ Public Class ParseAPI
                         ' block; "Public Type X" or a header with a trailing comment is not taken
                         ' as a start.
                         If Split(sLine, " ").Length <= 2 Then
-                            sTYPENAME = Split(sLine, " ")(1).ToString
+                            sTYPENAME = Split(sLine, " ")(1)
                             sColumn = sLine
 
                             ' Basic and C# headers need different attribute syntax; ^^SCOPE^^
                             ' stays in the stored text as a marker, and nothing in this class
                             ' replaces it.
-                            sLine = sLine.Replace("Type ", "<StructLayout(LayoutKind.Sequential)> ^^SCOPE^^  Structure ").ToString
-                            sColumn = sColumn.Replace("Type ", "[StructLayout(LayoutKind.Sequential)] " & vbCrLf & "^^SCOPE^^  struct ").ToString & "{" & vbCrLf
+                            sLine = sLine.Replace("Type ", "<StructLayout(LayoutKind.Sequential)> ^^SCOPE^^  Structure ")
+                            sColumn = sColumn.Replace("Type ", "[StructLayout(LayoutKind.Sequential)] " & vbCrLf & "^^SCOPE^^  struct ") & "{" & vbCrLf
 
                             '/// Set state of parser
                             bTypeReached = True
@@ -85,8 +85,8 @@ Public Class ParseAPI
                         '/// End of type reached.
                         sColumn = sLine
 
-                        sLine = sLine.Replace("End Type", "End Structure").ToString
-                        sColumn = sColumn.Replace("End Type", "}" & vbCrLf).ToString
+                        sLine = sLine.Replace("End Type", "End Structure")
+                        sColumn = sColumn.Replace("End Type", "}" & vbCrLf)
 
                         sHeader &= sLine & vbCrLf
                         ' Applied to the whole accumulated block, so every old 32-bit Long becomes
@@ -215,7 +215,7 @@ Public Class ParseAPI
                         If Split(sLine, "=").Length <= 2 Then
                             ' The name is the second space-separated token, so the line must start
                             ' with "Const".
-                            sConstName = Split(sLine, " ")(1).ToString
+                            sConstName = Split(sLine, " ")(1)
                             sLine = "^^SCOPE^^ " & sLine
 
                             sHeader = sLine
@@ -271,9 +271,9 @@ Public Class ParseAPI
                         ' the quoted library.
                         If Split(sLine, " ").Length > 5 Then
                             ' ** Gets the Declre type: Sub or Function
-                            sFuncName = Split(sLine, " ")(2).ToString
+                            sFuncName = Split(sLine, " ")(2)
 
-                            sLib = Split(sLine, " ")(4).ToString()
+                            sLib = Split(sLine, " ")(4)
                             If InStr(sLib, ".") = 0 Then
                                 ' A library named without an extension gets ".dll" inserted before
                                 ' its closing quote: "kernel32" becomes "kernel32.dll". The quote
@@ -289,10 +289,10 @@ Public Class ParseAPI
                                 sFuncParams = sLine.Substring(sLine.IndexOf("(") + 1, sLine.IndexOf(")") - (sLine.IndexOf("(") + 1))
                                 sFuncName = sFuncName
 
-                                If Split(sLine, " ")(1).Trim.ToString = "Function" Then
+                                If Split(sLine, " ")(1).Trim = "Function" Then
                                     ' The return type is the word after "As " following the first
                                     ' ")", e.g. "Long" in "() As Long".
-                                    sReturn = Split(sLine.Substring(sLine.IndexOf(")") + 1), "As ")(1).ToString
+                                    sReturn = Split(sLine.Substring(sLine.IndexOf(")") + 1), "As ")(1)
 
                                 End If
                             Catch ex As Exception
@@ -301,8 +301,8 @@ Public Class ParseAPI
 
                             ' sBasicParams collects the Basic parameters and sCSharpParams the C#
                             ' ones; they start equal and are rewritten separately.
-                            Dim sBasicParams As String() = sFuncParams.Split(CChar(","))
-                            Dim sCSharpParams As String() = sFuncParams.Split(CChar(","))
+                            Dim sBasicParams As String() = sFuncParams.Split(","c)
+                            Dim sCSharpParams As String() = sFuncParams.Split(","c)
 
                             Dim iMax As Integer = sBasicParams.Length
                             Dim sStructVal As String = String.Empty
@@ -312,7 +312,7 @@ Public Class ParseAPI
                                 For iParam = 0 To iMax - 1
                                     Dim bMarsh As Boolean = False
 
-                                    Dim sWords As String() = sBasicParams(iParam).Trim().Split(CChar(" "))
+                                    Dim sWords As String() = sBasicParams(iParam).Trim().Split(" "c)
 
                                     '/// Invoke proper modifiers for this param
                                     Dim sCSharpParam As String = sCSharpParams(iParam)
@@ -322,9 +322,9 @@ Public Class ParseAPI
                                         If sWords.Length > 3 Then
                                             ' With four or more tokens, as in "ByVal hWnd As
                                             ' Long", the type is token 3.
-                                            bMarsh = MarshalStructValue(sWords(3).ToString(), sStructVal)
+                                            bMarsh = MarshalStructValue(sWords(3), sStructVal)
                                         Else
-                                            bMarsh = MarshalStructValue(sWords(sWords.Length - 1).ToString(), sStructVal)
+                                            bMarsh = MarshalStructValue(sWords(sWords.Length - 1), sStructVal)
                                         End If
                                     End If
 
@@ -417,9 +417,9 @@ Public Class ParseAPI
                             '/// GET THE SUBS
                             ' ** Gets the Declre type: Sub or Function
 
-                            sFuncName = Split(sLine, " ")(2).ToString
+                            sFuncName = Split(sLine, " ")(2)
 
-                            sLib = Split(sLine, " ")(4).ToString()
+                            sLib = Split(sLine, " ")(4)
                             If InStr(sLib, ".") = 0 Then
                                 sLib = sLib.Substring(0, Len(sLib) - 1) & ".dll" & sLib.Substring(Len(sLib) - 1)
                             End If
@@ -429,16 +429,16 @@ Public Class ParseAPI
                                 sFuncParams = sLine.Substring(sLine.IndexOf("(") + 1, sLine.IndexOf(")") - (sLine.IndexOf("(") + 1))
                                 sFuncName = sFuncName
 
-                                If Split(sLine, " ")(1).Trim.ToString = "Function" Then
-                                    sReturn = Split(sLine.Substring(sLine.IndexOf(")") + 1), "As ")(1).ToString
+                                If Split(sLine, " ")(1).Trim = "Function" Then
+                                    sReturn = Split(sLine.Substring(sLine.IndexOf(")") + 1), "As ")(1)
 
                                 End If
                             Catch ex As Exception
                                 sFuncParams = ""
                             End Try
 
-                            Dim sBasicParams As String() = sFuncParams.Split(CChar(","))
-                            Dim sCSharpParams As String() = sFuncParams.Split(CChar(","))
+                            Dim sBasicParams As String() = sFuncParams.Split(","c)
+                            Dim sCSharpParams As String() = sFuncParams.Split(","c)
 
                             Dim iMax As Integer = sBasicParams.Length
                             Dim sStructVal As String = String.Empty
@@ -448,7 +448,7 @@ Public Class ParseAPI
                                 For iParam = 0 To iMax - 1
 
                                     Dim bMarsh As Boolean = False
-                                    Dim sWords As String() = sBasicParams(iParam).Trim().Split(CChar(" "))
+                                    Dim sWords As String() = sBasicParams(iParam).Trim().Split(" "c)
 
                                     '/// Invoke proper modifiers for this param
                                     Dim sCSharpParam As String = sCSharpParams(iParam)
@@ -456,9 +456,9 @@ Public Class ParseAPI
 
                                     If sWords.Length >= 2 Then
                                         If sWords.Length > 3 Then
-                                            bMarsh = MarshalStructValue(sWords(3).ToString(), sStructVal)
+                                            bMarsh = MarshalStructValue(sWords(3), sStructVal)
                                         Else
-                                            bMarsh = MarshalStructValue(sWords(sWords.Length - 1).ToString(), sStructVal)
+                                            bMarsh = MarshalStructValue(sWords(sWords.Length - 1), sStructVal)
                                         End If
                                     End If
 
@@ -619,7 +619,7 @@ Public Class ParseAPI
             strA = strA.Substring(0, InStr(strA, "'") - 1).Trim
         End If
 
-        Dim st As String() = Split(strA.Trim.ToString(), " As ")
+        Dim st As String() = Split(strA.Trim, " As ")
         If st.Length > 1 Then
             Buffer = st(st.Length() - 1) & " " & st(st.Length() - 2)
             Return (Buffer)
