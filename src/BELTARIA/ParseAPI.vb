@@ -4,10 +4,7 @@ Namespace BELTARIA
 
 Public Class ParseAPI
 
-    Private sOldAPI As String
-    Private sNewAPI As String
     Private pFile As String
-    Private pReader As StreamReader
 
     ''' <summary>
     ''' A missing file leaves pFile empty, and every Get method then returns without reading
@@ -203,7 +200,6 @@ Public Class ParseAPI
             Dim pReader As StreamReader = File.OpenText(pFile)
             Dim sLine As String = pReader.ReadLine
             Dim sHeader As String = ""
-            Dim sDetail As String = ""
             Dim sConstName As String = ""
 
             Do While Not sLine Is Nothing
@@ -250,8 +246,6 @@ Public Class ParseAPI
                 Exit Sub
             End If
 
-            Dim sHeader As String = ""
-            Dim sDetail As String = ""
             Dim sReturn As String = String.Empty
             Dim sCSharp As String
             Dim sFuncName As String
@@ -287,7 +281,6 @@ Public Class ParseAPI
                                 ' if either is missing the Substring throws and the catch leaves
                                 ' the list empty.
                                 sFuncParams = sLine.Substring(sLine.IndexOf("(") + 1, sLine.IndexOf(")") - (sLine.IndexOf("(") + 1))
-                                sFuncName = sFuncName
 
                                 If Split(sLine, " ")(1).Trim = "Function" Then
                                     ' The return type is the word after "As " following the first
@@ -396,8 +389,6 @@ Public Class ParseAPI
                 Exit Sub
             End If
 
-            Dim sHeader As String = ""
-            Dim sDetail As String = ""
             Dim sReturn As String = String.Empty
             Dim sCSharp As String
             Dim sFuncName As String
@@ -427,7 +418,6 @@ Public Class ParseAPI
                             sFuncParams = ""
                             Try
                                 sFuncParams = sLine.Substring(sLine.IndexOf("(") + 1, sLine.IndexOf(")") - (sLine.IndexOf("(") + 1))
-                                sFuncName = sFuncName
 
                                 If Split(sLine, " ")(1).Trim = "Function" Then
                                     sReturn = Split(sLine.Substring(sLine.IndexOf(")") + 1), "As ")(1)
@@ -612,7 +602,6 @@ Public Class ParseAPI
 
         strA = strA.Replace("ByRef", "")
         strA = strA.Replace("ByVal", "")
-        Dim Buffer As String
         If InStr(strA, "'") > 0 Then
             ' InStr is 1-based, so taking InStr - 1 characters keeps only the text before the
             ' quote.
@@ -621,8 +610,7 @@ Public Class ParseAPI
 
         Dim st As String() = Split(strA.Trim, " As ")
         If st.Length > 1 Then
-            Buffer = st(st.Length() - 1) & " " & st(st.Length() - 2)
-            Return (Buffer)
+            Return st(st.Length() - 1) & " " & st(st.Length() - 2)
         Else
             Return ""
         End If
