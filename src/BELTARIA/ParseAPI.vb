@@ -27,7 +27,7 @@ Public Class ParseAPI
         '/// Declares & Variables
         Dim sHeader As String = String.Empty
         Dim sDetail As String = String.Empty
-        Dim sColumn As String = String.Empty
+        Dim sCSharpLine As String = String.Empty
         Dim sTYPENAME As String = String.Empty
         Dim bTypeReached As Boolean = False
         Dim bBypass As Boolean = False
@@ -57,13 +57,13 @@ Public Class ParseAPI
                         ' as a start.
                         If Split(sLine, " ").Length <= 2 Then
                             sTYPENAME = Split(sLine, " ")(1)
-                            sColumn = sLine
+                            sCSharpLine = sLine
 
                             ' Basic and C# headers need different attribute syntax; ^^SCOPE^^
                             ' stays in the stored text as a marker, and nothing in this class
                             ' replaces it.
                             sLine = sLine.Replace("Type ", "<StructLayout(LayoutKind.Sequential)> ^^SCOPE^^  Structure ")
-                            sColumn = sColumn.Replace("Type ", "[StructLayout(LayoutKind.Sequential)] " & vbCrLf & "^^SCOPE^^  struct ") & "{" & vbCrLf
+                            sCSharpLine = sCSharpLine.Replace("Type ", "[StructLayout(LayoutKind.Sequential)] " & vbCrLf & "^^SCOPE^^  struct ") & "{" & vbCrLf
 
                             '/// Set state of parser
                             bTypeReached = True
@@ -80,10 +80,10 @@ Public Class ParseAPI
                     If InStr(1, sLine, "End Type", vbBinaryCompare) <> 0 Then
 
                         '/// End of type reached.
-                        sColumn = sLine
+                        sCSharpLine = sLine
 
                         sLine = sLine.Replace("End Type", "End Structure")
-                        sColumn = sColumn.Replace("End Type", "}" & vbCrLf)
+                        sCSharpLine = sCSharpLine.Replace("End Type", "}" & vbCrLf)
 
                         sHeader &= sLine & vbCrLf
                         ' Applied to the whole accumulated block, so every old 32-bit Long becomes
@@ -91,7 +91,7 @@ Public Class ParseAPI
                         ' words.
                         sHeader = sHeader.Replace("Long", "Integer")
 
-                        sDetail &= sColumn & vbCrLf
+                        sDetail &= sCSharpLine & vbCrLf
                         sDetail = sDetail.Replace("Long", "Integer")
 
                         ' Long was already turned into Integer above, and ChangeDeclartion maps
@@ -145,25 +145,25 @@ Public Class ParseAPI
                             If bArr And Not bBypass Then
                                 strMarshalOut = sMarshalLine.Replace("<", "[")
                                 strMarshalOut = strMarshalOut.Replace(">", "]" & vbCrLf)
-                                Dim matchMarshal As String = strMarshalOut.Substring(strMarshalOut.IndexOf("]" & vbCrLf) + 1)
-                                matchMarshal = matchMarshal.Replace("^^SCOPE^^ ", "").Trim
-                                matchMarshal = ChangeNotation(matchMarshal)
+                                Dim strMarshalSub As String = strMarshalOut.Substring(strMarshalOut.IndexOf("]" & vbCrLf) + 1)
+                                strMarshalSub = strMarshalSub.Replace("^^SCOPE^^ ", "").Trim
+                                strMarshalSub = ChangeNotation(strMarshalSub)
 
-                                sDetail &= strMarshalOut.Substring(0, strMarshalOut.IndexOf("]" & vbCrLf) + Len("]" & vbCrLf)) & "^^SCOPE^^ " & matchMarshal & ";" & vbCrLf
+                                sDetail &= strMarshalOut.Substring(0, strMarshalOut.IndexOf("]" & vbCrLf) + Len("]" & vbCrLf)) & "^^SCOPE^^ " & strMarshalSub & ";" & vbCrLf
                                 sHeader &= sMarshalLine & vbCrLf
 
                             Else
 
                                 If bBypass Then
-                                    sDetail &= sColumn
+                                    sDetail &= sCSharpLine
                                     sHeader &= sLine & vbCrLf
 
                                 Else
 
                                     ' Plain member: "left As Long" becomes "Long left", and later
                                     ' "int  left" after ChangeDeclartion.
-                                    Dim tmpLine As String = ChangeNotation(sColumn)
-                                    sDetail &= "^^SCOPE^^ " & tmpLine & ";" & vbCrLf
+                                    Dim sCSharpMember As String = ChangeNotation(sCSharpLine)
+                                    sDetail &= "^^SCOPE^^ " & sCSharpMember & ";" & vbCrLf
                                     sHeader &= "^^SCOPE^^ " & sLine & vbCrLf
                                 End If
                             End If
@@ -175,9 +175,9 @@ Public Class ParseAPI
                 End If
                 '/// read next line from file
                 sLine = pReader.ReadLine
-                ' sColumn starts each pass as a copy of the raw line; the header and End Type
-                ' branches rewrite sLine and sColumn separately for Basic and C#.
-                sColumn = sLine
+                ' sCSharpLine starts each pass as a copy of the raw line; the header and End Type
+                ' branches rewrite sLine and sCSharpLine separately for Basic and C#.
+                sCSharpLine = sLine
             Loop
             pReader.Close()
 
